@@ -100,7 +100,7 @@ Public Class imageViewer
 
     Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
         Dim sfd = New SaveFileDialog
-        sfd.Filter = "TIF Image (*.tif) | *tif"
+        sfd.Filter = "TIF Image (*.tif) | *.tif"
         If sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' The check ignores case, so "scan.TIF" is kept as is and "scan" becomes "scan.tif".
             If sfd.FileName.EndsWith(".tif", StringComparison.OrdinalIgnoreCase) Then
