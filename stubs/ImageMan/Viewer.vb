@@ -104,12 +104,11 @@ Namespace DTI.ImageMan.Winforms
             AutoScrollMinSize = PageSize()
         End Sub
 
+        ''' <summary>
+        ''' Each wheel step zooms by MouseZoomPercentage instead of scrolling.
+        ''' </summary>
         Protected Overrides Sub OnMouseWheel(ByVal e As MouseEventArgs)
-            If MouseWheelBehavior = MouseWheelBehaviors.Zoom Then
-                ZoomLevel = Math.Max(MouseZoomPercentage, ZoomLevel + MouseZoomPercentage * e.Delta / 120)
-            Else
-                MyBase.OnMouseWheel(e)
-            End If
+            If MouseWheelBehavior = MouseWheelBehaviors.Zoom Then ZoomLevel = Math.Max(MouseZoomPercentage, ZoomLevel + MouseZoomPercentage * e.Delta / 120)
         End Sub
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
