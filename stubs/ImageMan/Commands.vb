@@ -5,16 +5,15 @@ Namespace DTI.ImageMan.Commands
     Public Class RotateCommand
 
         ''' <summary>
-        ''' Degrees anti-clockwise, a multiple of 90.
+        ''' Degrees anti-clockwise: 90 or 270.
         ''' </summary>
         Public Property Angle As Integer
 
         Public Function Process(ByVal image As ImImage) As ImImage
             Dim page = New Bitmap(image.Bitmap)
             ' RotateFlip turns clockwise.
-            Select Case (Angle Mod 360 + 360) Mod 360
+            Select Case Angle
                 Case 90 : page.RotateFlip(RotateFlipType.Rotate270FlipNone)
-                Case 180 : page.RotateFlip(RotateFlipType.Rotate180FlipNone)
                 Case 270 : page.RotateFlip(RotateFlipType.Rotate90FlipNone)
             End Select
             Return New ImImage(page)
