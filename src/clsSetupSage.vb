@@ -26,7 +26,7 @@ Public Class clsSetupSage
             ' first.
             If CheckforSWPatchLine() Then
                 ' With 10 lines, this array has indices 0 to 11, and the new entry goes at index
-                ' 10.
+                ' 10, or just before the section that follows the header, which moves down one.
                 Dim UpdatedFile(FileContents.Length + 1) As String
                 ReDim NewFile(FileContents.Length + 1)
 
@@ -35,10 +35,18 @@ Public Class clsSetupSage
                 Dim Addinstring As String
                 Dim Counter = 0
                 Dim AddinlineFound = False
-                ' The new entry's number is one more than the count of "Addin" lines after the
-                ' header. For example, Addin1 and Addin2 give Addin3.
+                ' The new entry's number is one more than the count of "Addin" lines under the
+                ' header, up to the next section. For example, Addin1 and Addin2 give Addin3.
                 Dim AddinNumbercntr = 1
+                Dim NewLineIndex = -1
                 For Each line In FileContents
+                    If AddinlineFound AndAlso Left(line, 1) = "[" Then
+                        ' The next section ends the add-in section: the new entry's place is kept
+                        ' here, inside it.
+                        AddinlineFound = False
+                        NewLineIndex = Counter
+                        Counter = Counter + 1
+                    End If
                     If line = LinetoSearchFor Then AddinlineFound = True
                     If AddinlineFound AndAlso Left(line, 5) = "Addin" Then
                         AddinNumbercntr = AddinNumbercntr + 1
@@ -50,7 +58,8 @@ Public Class clsSetupSage
                 Next
                 Addinstring = "Addin" & AddinNumbercntr & "="
                 Dim NewLineToadd = Addinstring & DisplayName & "," & PathofExecutable & "," & IconName & "," & ExeName & ",," & ModuleName
-                UpdatedFile(Counter) = NewLineToadd
+                If NewLineIndex = -1 Then NewLineIndex = Counter
+                UpdatedFile(NewLineIndex) = NewLineToadd
                 IO.File.WriteAllLines(ProgramFolderPath & "\Sage\Accounts\Sage.ini", UpdatedFile)
 
             Else

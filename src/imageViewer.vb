@@ -63,6 +63,7 @@ Public Class imageViewer
         Viewer1.Images.Clear()
         Viewer1.Images.Load(ms)
         totalImages.Text = "/ " & Viewer1.Images.Count
+        currentImageIndex.Text = Viewer1.Images.CurrentImageIndex + 1
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
@@ -132,11 +133,25 @@ Public Class imageViewer
             Dim pd = New PrintDialog
             pd.AllowCurrentPage = True
             pd.AllowSomePages = True
+            ' The dialog takes only page numbers that the document has.
+            pd.PrinterSettings.MinimumPage = 1
+            pd.PrinterSettings.MaximumPage = Viewer1.Images.Count
+            pd.PrinterSettings.FromPage = 1
+            pd.PrinterSettings.ToPage = Viewer1.Images.Count
             ' Reset before each job so a second print starts again at the first page instead of
             ' past the last one.
             currentPrintingImage = 0
 
             If pd.ShowDialog = Windows.Forms.DialogResult.OK Then
+                ' Only the pages that the user chose are printed: all, the current one or a range.
+                lastPrintingImage = Viewer1.Images.Count - 1
+                If pd.PrinterSettings.PrintRange = PrintRange.CurrentPage Then
+                    currentPrintingImage = Viewer1.Images.CurrentImageIndex
+                    lastPrintingImage = currentPrintingImage
+                ElseIf pd.PrinterSettings.PrintRange = PrintRange.SomePages Then
+                    currentPrintingImage = pd.PrinterSettings.FromPage - 1
+                    lastPrintingImage = pd.PrinterSettings.ToPage - 1
+                End If
                 Dim myPrintDocument As PrintDocument = New PrintDocument
 
                 AddHandler myPrintDocument.PrintPage, AddressOf pd_PrintScaledPage
@@ -150,11 +165,12 @@ Public Class imageViewer
     End Sub
 
     Dim currentPrintingImage As Integer
+    Dim lastPrintingImage As Integer
     ''' <summary>
     ''' Prints one page per call, starting at currentPrintingImage, and asks for more pages until
-    ''' every image has been printed. PaperSize is in hundredths of an inch, the default unit of a
-    ''' printer Graphics, so an A4 sheet (827 x 1169) gets the image scaled to 827 x 1169 and drawn
-    ''' from the top-left corner.
+    ''' lastPrintingImage has been printed. PaperSize is in hundredths of an inch, the default unit
+    ''' of a printer Graphics, so an A4 sheet (827 x 1169) gets the image scaled to 827 x 1169 and
+    ''' drawn from the top-left corner.
     ''' </summary>
     Private Sub pd_PrintScaledPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
@@ -169,7 +185,7 @@ Public Class imageViewer
         ' Only the scaled copy is disposed; the source page stays owned by Viewer1.Images.
         result.Dispose()
         currentPrintingImage += 1
-        If currentPrintingImage >= Viewer1.Images.Count Then
+        If currentPrintingImage > lastPrintingImage Then
             e.HasMorePages = False
         Else
             e.HasMorePages = True

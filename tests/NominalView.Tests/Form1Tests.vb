@@ -72,6 +72,10 @@ Public Class Form1Tests
         Dim added = AddToSage({"[SFWAddIns]", "Addin1=A", "Addin2=B"})
         Assert.StartsWith("Addin3=", added(3))
         Assert.EndsWith(",,", added(3))
+        ' Under its own header, before the section that follows.
+        added = AddToSage({"[SFWAddIns]", "Addin1=A", "[Other]", "x=1"})
+        Assert.StartsWith("Addin2=", added(2))
+        Assert.Equal("[Other]", added(3))
         added = AddToSage({"[Other]"})
         Assert.Equal("[SFWAddIns]", added(2))
         Assert.StartsWith("Addin1=", added(3))

@@ -54,16 +54,23 @@ Module Pages
     End Function
 
     ''' <summary>
-    ''' Answers the next dialog as a user would: types text into its focused box, if given, and
-    ''' presses its default button.
+    ''' Answers the next dialog as a user would: types text into its focused box, if given, chooses
+    ''' pages from and to in a print dialog, if given, and presses its default button.
     ''' </summary>
-    Sub AnswerDialog(Optional ByVal text As String = Nothing)
+    Sub AnswerDialog(Optional ByVal text As String = Nothing, Optional ByVal pages() As Integer = Nothing)
         Dim timer = New Timer With {.Interval = 300}
         AddHandler timer.Tick, Sub()
                                    Dim dialog = Application.OpenForms(Application.OpenForms.Count - 1)
                                    If dialog.AcceptButton Is Nothing Then Return
                                    timer.Stop()
                                    If text IsNot Nothing Then dialog.ActiveControl.Text = text
+                                   If pages IsNot Nothing Then
+                                       Dim range = dialog.Controls.OfType(Of GroupBox)().Single(Function(g) g.Text = "Print range")
+                                       range.Controls.OfType(Of RadioButton)().Single(Function(r) r.Text = "Pa&ges").Checked = True
+                                       Dim fromTo = range.Controls.OfType(Of TextBox)().ToArray()
+                                       fromTo(0).Text = pages(0)
+                                       fromTo(1).Text = pages(1)
+                                   End If
                                    dialog.AcceptButton.PerformClick()
                                End Sub
         timer.Start()

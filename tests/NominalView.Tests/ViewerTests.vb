@@ -85,13 +85,16 @@ Public Class ViewerTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub PrintSendsEveryPageScaledToThePaper()
+    ''' <summary>
+    ''' Prints a new viewer's document to the PDF printer, through the dialog with pages from and
+    ''' to chosen, if given, and returns the printed pages as PNG files, in order.
+    ''' </summary>
+    Private Function Print(Optional ByVal pages() As Integer = Nothing) As String()
         Dim pdfs = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Directory.CreateDirectory(pdfs)
         Dim before = Directory.GetFiles(pdfs)
         Using viewer = OpenViewer()
-            AnswerDialog()
+            AnswerDialog(pages:=pages)
             viewer.ToolStripButton7.PerformClick()
         End Using
         Dim pdf As String = Nothing
@@ -101,13 +104,24 @@ Public Class ViewerTests
             If pdf IsNot Nothing Then Exit For
         Next
         Threading.Thread.Sleep(2000)
-        Dim pages = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())
-        Process.Start("pdftoppm", "-r 100 -png """ & pdf & """ " & pages).WaitForExit()
-        Dim printed = Directory.GetFiles(Path.GetTempPath(), Path.GetFileName(pages) & "*.png")
+        Dim printed = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())
+        Process.Start("pdftoppm", "-r 100 -png """ & pdf & """ " & printed).WaitForExit()
+        Return Directory.GetFiles(Path.GetTempPath(), Path.GetFileName(printed) & "*.png").OrderBy(Function(f) f).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub PrintSendsTheChosenPagesScaledToThePaper()
+        Dim printed = Print()
         Assert.Equal(3, printed.Length)
         ' The 40 x 40 square of a 200 x 300 page, scaled to A4, is over 150 wide and high.
-        Using first = New Bitmap(printed.Min())
+        Using first = New Bitmap(printed(0))
             Assert.True(IsDark(first.GetPixel(150, 150)))
+        End Using
+        printed = Print({2, 3})
+        Assert.Equal(2, printed.Length)
+        ' The square of the 300 x 200 page, scaled to A4, is under 150 wide.
+        Using first = New Bitmap(printed(0))
+            Assert.False(IsDark(first.GetPixel(150, 150)))
         End Using
     End Sub
 
