@@ -101,7 +101,7 @@ Namespace DTI.ImageMan.Winforms
 
         Protected Overrides Sub OnResize(ByVal e As EventArgs)
             MyBase.OnResize(e)
-            AutoScrollMinSize = PageSize()
+            ShowPage()
         End Sub
 
         ''' <summary>
