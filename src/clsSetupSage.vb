@@ -5,7 +5,7 @@ Public Class clsSetupSage
     Private NewFile() As String
 
     Private Function CheckforSWPatchLine() As Boolean
-        Dim ProgramFolderPath As Object = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
+        Dim ProgramFolderPath As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
         FileContents = IO.File.ReadAllLines(ProgramFolderPath & "\Sage\Accounts\Sage.ini")
         Dim ReturnValue = False
         For Each line In FileContents
@@ -19,7 +19,7 @@ Public Class clsSetupSage
         ' addin 2 = name ,path to exe = c:\.....,icon file name =bla.ico, exename = something.exe, , ModuleName = ....
 
         'Find wether there is a install of Sage Accounts
-        Dim ProgramFolderPath As Object = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
+        Dim ProgramFolderPath As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
         ' If there is no settings file, nothing is written.
         If IO.File.Exists(ProgramFolderPath & "\Sage\Accounts\Sage.ini") Then
             ' This call also loads FileContents, which both branches below read, so it must run
@@ -28,10 +28,7 @@ Public Class clsSetupSage
                 ' With 10 lines, this array has indices 0 to 11, and the new entry goes at index
                 ' 10, or just before the section that follows the header, which moves down one.
                 Dim UpdatedFile(FileContents.Length + 1) As String
-                ReDim NewFile(FileContents.Length + 1)
 
-                Dim Linechanged() As String
-                ReDim Linechanged(9)
                 Dim Addinstring As String
                 Dim Counter = 0
                 Dim AddinlineFound = False
@@ -50,7 +47,6 @@ Public Class clsSetupSage
                     If line = LinetoSearchFor Then AddinlineFound = True
                     If AddinlineFound AndAlso Left(line, 5) = "Addin" Then
                         AddinNumbercntr = AddinNumbercntr + 1
-                        UpdatedFile(Counter) = line
                     End If
 
                     UpdatedFile(Counter) = line
