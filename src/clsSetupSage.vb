@@ -4,7 +4,7 @@ Public Class clsSetupSage
     Private LinetoSearchFor As String = "[SFWAddIns]"
     Private NewFile() As String
 
-    Private Function CheckforSWPatchLine() As Boolean
+    Private Function CheckforAddinsSectionLine() As Boolean
         Dim ProgramFolderPath As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
         FileContents = IO.File.ReadAllLines(ProgramFolderPath & "\Sage\Accounts\Sage.ini")
         Dim ReturnValue = False
@@ -24,7 +24,7 @@ Public Class clsSetupSage
         If IO.File.Exists(ProgramFolderPath & "\Sage\Accounts\Sage.ini") Then
             ' This call also loads FileContents, which both branches below read, so it must run
             ' first.
-            If CheckforSWPatchLine() Then
+            If CheckforAddinsSectionLine() Then
                 ' With 10 lines, this array has indices 0 to 11, and the new entry goes at index
                 ' 10, or just before the section that follows the header, which moves down one.
                 Dim UpdatedFile(FileContents.Length + 1) As String
