@@ -160,7 +160,7 @@ Public Class imageViewer
                 myPrintDocument.Print()
             End If
         Catch ex As Exception
-            MessageBox.Show("Error while printing: " & Chr(13) & Chr(10) & ex.Message)
+            MessageBox.Show("Error while printing: " & vbCrLf & ex.Message)
         End Try
     End Sub
 
