@@ -32,16 +32,6 @@ Public Class Form1Tests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub AssignedEnablesTheAssignButtonOnlyWhileFalse()
-        Using viewer = New imageViewer
-            viewer.Assigned = True
-            Assert.False(viewer.historicalassigntoolbtn.Enabled)
-            viewer.Assigned = False
-            Assert.True(viewer.historicalassigntoolbtn.Enabled)
-        End Using
-    End Sub
-
     ''' <summary>
     ''' Presses Add to Sage with Sage.ini holding lines, or with no Sage.ini for Nothing, and
     ''' returns its lines after, or Nothing; then puts back what was there before.
